@@ -25,6 +25,35 @@ Public Class MazeForm
 
     End Sub
 
+    Private Sub NewMaze()
+
+        ' Drawer comes first, because FitMazeToPrinter reads its cell size.
+        Drawer = New Painter With {.CellSize = New Size(CInt(NewMazeDialog.CellWidthTextBox.Text), CInt(NewMazeDialog.CellHeightTextBox.Text))}
+
+        SizeBound = NewMazeDialog.UsePrintSizeCheck.Checked
+
+        If SizeBound Then
+
+            Maze = FitMazeToPrinter()
+
+        Else
+
+            Maze = New Maze(CInt(NewMazeDialog.ColumnsTextBox.Text), CInt(NewMazeDialog.RowsTextBox.Text))
+
+        End If
+
+        StartNode = Point.Empty
+        EndNode = New Point(Maze.Columns - 1, Maze.Rows - 1)
+
+        Maze.Generate(StartNode)
+
+        MazeBoundary.Location = New Point(0, MainMenu.Bottom)
+
+        UpdateBuffer()
+        Refresh()
+
+    End Sub
+
     Private Sub SolveToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SolveToolStripMenuItem.Click
 
         Solution.Clear()
