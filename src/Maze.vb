@@ -129,7 +129,7 @@ Public Class Maze
                 ' cell it moves into is marked visited on the next pass.
                 Me.Cell(Location)(Neighbors(Index).Direction) = False
                 Location = Neighbors(Index).Coords
-            Else
+            ElseIf Visited.Count > 0 Then
                 Location = Visited.Pop
             End If
         End While
@@ -144,8 +144,8 @@ Public Class Maze
 
         Dim Current As Adjacent
 
-        ' Current starts as Nothing, so the first pass runs with an empty stack.
-        While Not (Visited.Count = 0 AndAlso Current IsNot Nothing)
+        ' Ends at the goal, or back at the start with an empty stack and nothing left to try.
+        While True
             If Location = Goal Then
                 Solution.Add(Goal)
                 ' A stack enumerates from top to bottom, so the path runs from goal back to start.
@@ -166,8 +166,10 @@ Public Class Maze
             If Current IsNot Nothing Then
                 Visited.Push(Location)
                 Location = Current.Coords
-            Else
+            ElseIf Visited.Count > 0 Then
                 Location = Visited.Pop
+            Else
+                Exit While
             End If
         End While
 

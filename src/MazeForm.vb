@@ -6,7 +6,7 @@ Public Class MazeForm
     Dim Drawer As Painter
     Dim Buffer As BufferedGraphics
     Dim Origin As Point
-    Dim Solution As List(Of Point)
+    Dim Solution As New List(Of Point)
     Dim SizeBound As Boolean
     Dim LastFile As String
 
