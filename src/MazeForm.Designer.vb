@@ -40,6 +40,7 @@ Partial Class MazeForm
         Me.PageSetup = New System.Windows.Forms.PageSetupDialog()
         Me.PrintDialog = New System.Windows.Forms.PrintDialog()
         Me.SaveDialog = New System.Windows.Forms.SaveFileDialog()
+        Me.OpenDialog = New System.Windows.Forms.OpenFileDialog()
         Me.MainMenu.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -151,6 +152,10 @@ Partial Class MazeForm
         '
         Me.SaveDialog.Filter = "Maze file|*.bmp"
         '
+        'OpenDialog
+        '
+        Me.OpenDialog.Filter = "Maze file|*.bmp"
+        '
         'MazeForm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -184,5 +189,6 @@ Partial Class MazeForm
     Friend WithEvents PageSetup As System.Windows.Forms.PageSetupDialog
     Friend WithEvents PrintDialog As System.Windows.Forms.PrintDialog
     Friend WithEvents SaveDialog As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents OpenDialog As System.Windows.Forms.OpenFileDialog
 
 End Class

@@ -42,10 +42,16 @@ Public Class MazeForm
 
         End If
 
+        Maze.Generate(Point.Empty)
+
+        ShowMaze()
+
+    End Sub
+
+    Private Sub ShowMaze()
+
         StartNode = Point.Empty
         EndNode = New Point(Maze.Columns - 1, Maze.Rows - 1)
-
-        Maze.Generate(StartNode)
 
         MazeBoundary.Location = New Point(0, MainMenu.Bottom)
 
@@ -147,6 +153,33 @@ Public Class MazeForm
         End Using
 
     End Sub
+
+    Private Function LoadMaze(ByVal Path As String) As Maze
+
+        Using Image As New Bitmap(Path)
+
+            ' SaveMaze draws at 2x2-pixel cells, so a maze of C columns is 2C + 1 pixels wide.
+            Dim Item As New Maze((Image.Width - 1) \ 2, (Image.Height - 1) \ 2)
+
+            For Each Cell As Corners In Item.Grid
+
+                For Side As Integer = 0 To 3
+
+                    ' At that scale a side's middle pixel is the cell's corner plus both ends of the
+                    ' side, e.g. the top of cell (c, r) is (2c + 1, 2r).
+                    Dim Middle = Cell.Coordinates.Scale(New Size(2, 2)) + Corners.Directions(Side) + Corners.Directions((Side + 1) Mod 4)
+
+                    Cell(Side) = Image.GetPixel(Middle.X, Middle.Y).GetBrightness < 0.5
+
+                Next
+
+            Next
+
+            Return Item
+
+        End Using
+
+    End Function
 
     Private Function FitMazeToPrinter() As Maze
 
@@ -251,6 +284,25 @@ Public Class MazeForm
         If SaveDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
 
             SaveMaze(SaveDialog.FileName, New Painter With {.CellSize = New Size(2, 2)})
+
+            LastFile = SaveDialog.FileName
+
+        End If
+
+    End Sub
+
+    Private Sub OpenMazeToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles OpenMazeToolStripMenuItem.Click
+
+        If OpenDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
+
+            LastFile = OpenDialog.FileName
+            SolveToolStripMenuItem.Checked = False
+            ' An opened maze keeps its own size, so Page Setup leaves it alone.
+            SizeBound = False
+            Drawer = New Painter With {.CellSize = New Size(CInt(NewMazeDialog.CellWidthTextBox.Text), CInt(NewMazeDialog.CellHeightTextBox.Text))}
+            Maze = LoadMaze(LastFile)
+
+            ShowMaze()
 
         End If
 

@@ -4,15 +4,17 @@
 ''' </summary>
 Public Module FormDriver
     ''' <summary>
-    ''' Runs Start, which shows Button's form modally, and clicks Button as soon as that form shows.
+    ''' Runs Start, which shows a modal dialog, and clicks the button that Choose picks on it, as a
+    ''' user would, once the dialog has been up a while (Mono's file dialogs hang when answered as they
+    ''' open), and again until it closes.
     ''' </summary>
-    Public Sub Answer(Button As Button, Start As Action)
-        Using Clicker As New Timer With {.Interval = 20}
+    Public Sub Answer(Start As Action, Choose As Func(Of Form, IButtonControl))
+        Dim Seen As Form = Nothing
+        Using Clicker As New Timer With {.Interval = 200}
             AddHandler Clicker.Tick, Sub()
-                                         If Button.FindForm.Visible Then
-                                             Clicker.Stop()
-                                             Button.PerformClick()
-                                         End If
+                                         Dim Dialog = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal AndAlso x.Visible)
+                                         If Dialog IsNot Nothing AndAlso Dialog Is Seen Then Choose(Dialog).PerformClick()
+                                         Seen = Dialog
                                      End Sub
             Clicker.Start()
             Start()
@@ -33,7 +35,7 @@ Public Module FormDriver
         Dim Dialog = Global.MazeGenerator.My.MyProject.Forms.NewMazeDialog
         Dialog.ColumnsTextBox.Text = Columns.ToString
         Dialog.RowsTextBox.Text = Rows.ToString
-        Answer(Dialog.OK_Button, AddressOf Form.NewMazeToolStripMenuItem.PerformClick)
+        Answer(AddressOf Form.NewMazeToolStripMenuItem.PerformClick, Function(x) x.AcceptButton)
         Return Field(Form, "Maze")
     End Function
 

@@ -29,7 +29,7 @@ Public Class NewMazeTests
                 AssertWallsDrawn(Maze, Image, Form.MazeBoundary.Location, New Size(16, 16))
             End Using
 
-            Answer(Global.MazeGenerator.My.MyProject.Forms.NewMazeDialog.Cancel_Button, AddressOf Form.NewMazeToolStripMenuItem.PerformClick)
+            Answer(AddressOf Form.NewMazeToolStripMenuItem.PerformClick, Function(x) CType(x, NewMazeDialog).Cancel_Button)
             Assert.Same(Maze, Field(Form, "Maze"))
         End Using
     End Sub
