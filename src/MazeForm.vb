@@ -185,9 +185,9 @@ Public Class MazeForm
 
         Dim Settings As PageSettings = PageSetup.PageSettings
         ' Counts only whole cells that fit between the margins, e.g. (850 - 100 - 100) \ 5 = 130
-        ' columns.
-        Dim Size As New Size((Settings.PrintableArea.Width - Settings.Margins.Left - Settings.Margins.Right) \ _
-                              Drawer.CellSize.Width, (Settings.PrintableArea.Height - Settings.Margins.Top - _
+        ' columns. The paper size is used, since Mono leaves PrintableArea empty.
+        Dim Size As New Size((Settings.PaperSize.Width - Settings.Margins.Left - Settings.Margins.Right) \ _
+                              Drawer.CellSize.Width, (Settings.PaperSize.Height - Settings.Margins.Top - _
                               Settings.Margins.Bottom) \ Drawer.CellSize.Height)
         ' Swaps columns and rows so the maze follows a landscape page.
         If Settings.Landscape Then
