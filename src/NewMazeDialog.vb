@@ -18,10 +18,12 @@ Public Class NewMazeDialog
         Dim value As Integer
 
         ' Empty, non-numeric or out-of-range text fails TryParse, and zero or negatives fail the >
-        ' 0 test. OK reflects only the box that raised this event.
-        OK_Button.Enabled = Integer.TryParse(textBox.Text, value) AndAlso value > 0
-        ' Reads the OK state just set, so it must stay after the line above.
-        textBox.BackColor = If(OK_Button.Enabled, Drawing.Color.White, Drawing.Color.LightPink)
+        ' 0 test.
+        Dim IsUsable As Func(Of System.Windows.Forms.TextBox, Boolean) = Function(box) Integer.TryParse(box.Text, value) AndAlso value > 0
+
+        ' OK needs all four boxes to be usable, while each box shows only its own state.
+        OK_Button.Enabled = {ColumnsTextBox, RowsTextBox, CellWidthTextBox, CellHeightTextBox}.All(IsUsable)
+        textBox.BackColor = If(IsUsable(textBox), Drawing.Color.White, Drawing.Color.LightPink)
     End Sub
 
     Private Sub UsePrintSizeCheck_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UsePrintSizeCheck.CheckedChanged
