@@ -21,6 +21,25 @@ Public Class PrintTests
     End Sub
 
     <Fact>
+    Public Sub PageSetupOnAChangedPageMakesAPrintSizedMazeOfTheNewSize()
+        Dim Dialog = Global.MazeGenerator.My.MyProject.Forms.NewMazeDialog
+        Using Form As New MazeForm
+            Form.Show()
+            Dialog.UsePrintSizeCheck.Checked = True
+            Try
+                Dim Portrait = NewMaze(Form, 7, 5)
+                Form.PageSetup.PageSettings.Landscape = True
+                ' OK on the page setup, then Yes to the question whether to change the maze's size.
+                Answer(AddressOf Form.PageSetupToolStripMenuItem.PerformClick, Function(x) x.AcceptButton)
+
+                Assert.Equal(New Size(Portrait.Rows, Portrait.Columns), CType(Field(Form, "Maze"), Maze).Dimensions)
+            Finally
+                Dialog.UsePrintSizeCheck.Checked = False
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ThePrintedPageHoldsTheWallsAndThePathOnlyWhenSolved()
         Using Form As New MazeForm
             Form.Show()
