@@ -40,6 +40,16 @@ Public Module FormDriver
     End Function
 
     ''' <summary>
+    ''' Renders what the form shows, from its buffer.
+    ''' </summary>
+    Public Function Drawn(Form As MazeForm) As Bitmap
+        Drawn = New Bitmap(Form.MazeBoundary.Right, Form.MazeBoundary.Bottom)
+        Using Surface = Graphics.FromImage(Drawn)
+            CType(Field(Form, "Buffer"), BufferedGraphics).Render(Surface)
+        End Using
+    End Function
+
+    ''' <summary>
     ''' Asserts that the side middles of every cell in Image are dark exactly where the maze has walls.
     ''' </summary>
     Public Sub AssertWallsDrawn(Item As Maze, Image As Bitmap, Origin As Point, CellSize As Size)

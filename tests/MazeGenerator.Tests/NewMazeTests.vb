@@ -22,10 +22,7 @@ Public Class NewMazeTests
 
             ' Drawn below the menu at the dialog's 16-pixel cells.
             Assert.Equal(New Rectangle(0, Form.MainMenu.Bottom, 7 * 16 + 1, 5 * 16 + 1), Form.MazeBoundary)
-            Using Image As New Bitmap(Form.MazeBoundary.Right, Form.MazeBoundary.Bottom)
-                Using Surface = Graphics.FromImage(Image)
-                    CType(Field(Form, "Buffer"), BufferedGraphics).Render(Surface)
-                End Using
+            Using Image = Drawn(Form)
                 AssertWallsDrawn(Maze, Image, Form.MazeBoundary.Location, New Size(16, 16))
             End Using
 

@@ -1,6 +1,6 @@
 Public Class PrintTests
     <Fact>
-    Public Sub UsePrintSizeFitsWholeCellsBetweenTheMarginsAndALandscapePageSwapsThem()
+    Public Sub UsePrintSizeFitsWholeCellsBetweenTheMarginsAndPageSetupToLandscapeSwapsThem()
         Dim Dialog = Global.MazeGenerator.My.MyProject.Forms.NewMazeDialog
         Using Form As New MazeForm
             Form.Show()
@@ -12,23 +12,6 @@ Public Class PrintTests
                 Assert.InRange(Page.PaperSize.Height - Page.Margins.Top - Page.Margins.Bottom - Portrait.Rows * 16, 0, 15)
 
                 Page.Landscape = True
-                Dim Landscape = NewMaze(Form, 7, 5)
-                Assert.Equal(New Size(Portrait.Rows, Portrait.Columns), Landscape.Dimensions)
-            Finally
-                Dialog.UsePrintSizeCheck.Checked = False
-            End Try
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub PageSetupOnAChangedPageMakesAPrintSizedMazeOfTheNewSize()
-        Dim Dialog = Global.MazeGenerator.My.MyProject.Forms.NewMazeDialog
-        Using Form As New MazeForm
-            Form.Show()
-            Dialog.UsePrintSizeCheck.Checked = True
-            Try
-                Dim Portrait = NewMaze(Form, 7, 5)
-                Form.PageSetup.PageSettings.Landscape = True
                 ' OK on the page setup, then Yes to the question whether to change the maze's size.
                 Answer(AddressOf Form.PageSetupToolStripMenuItem.PerformClick, Function(x) x.AcceptButton)
 

@@ -16,10 +16,7 @@ Public Class SolveTests
             Next
 
             ' The red path runs through the middle of the start cell.
-            Using Image As New Bitmap(Form.MazeBoundary.Right, Form.MazeBoundary.Bottom)
-                Using Surface = Graphics.FromImage(Image)
-                    CType(Field(Form, "Buffer"), BufferedGraphics).Render(Surface)
-                End Using
+            Using Image = Drawn(Form)
                 Assert.Equal(Color.Red.ToArgb, Image.GetPixel(8, Form.MazeBoundary.Top + 8).ToArgb)
             End Using
 
