@@ -1,7 +1,7 @@
 Public Class OpenMazeTests
     <Fact>
     Public Sub ASavedMazeOpensWithTheSameWallsAndSaveThenWritesToTheOpenedFile()
-        ' A folder of its own keeps the file dialogs' listing short.
+        ' A folder of its own, where both file dialogs open.
         Dim Folder = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath, Guid.NewGuid.ToString)).FullName
         Dim Path = IO.Path.Combine(Folder, "maze.bmp")
         Try
