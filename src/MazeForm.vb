@@ -106,7 +106,10 @@ Public Class MazeForm
 
             ' The buffer spans from the form origin to the maze's far corner, so the offset area
             ' is included.
-            Buffer = BufferedGraphicsManager.Current.Allocate(CreateGraphics(), New Rectangle(0, 0, MazeBoundary.Right, MazeBoundary.Bottom))
+            ' OnPaint renders into e.Graphics, so the form's Graphics is needed only here.
+            Using Target As Graphics = CreateGraphics()
+                Buffer = BufferedGraphicsManager.Current.Allocate(Target, New Rectangle(0, 0, MazeBoundary.Right, MazeBoundary.Bottom))
+            End Using
 
         End If
 
@@ -216,7 +219,7 @@ Public Class MazeForm
 
         PageSetup.Document = PrintMaze
 
-        If PageSetup.ShowDialog <> Windows.Forms.DialogResult.None AndAlso SizeBound Then
+        If PageSetup.ShowDialog = Windows.Forms.DialogResult.OK AndAlso SizeBound Then
 
             If FitMazeToPrinter.Dimensions <> Maze.Dimensions Then
 
