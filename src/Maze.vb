@@ -1,7 +1,7 @@
 Imports System.Drawing
 
 Public Class Maze
-    Public Property Grid As Corners(,)
+    Public Property Grid As MazeCell(,)
     Public Property ShareWalls As Boolean = True
 
 
@@ -10,7 +10,7 @@ Public Class Maze
     ''' Initializes a new instance of the <see cref="Maze"/> class.
     ''' </summary>
     ''' <param name="Grid">The cell grid.</param>
-    Public Sub New(Grid As Corners(,))
+    Public Sub New(Grid As MazeCell(,))
         Me.Grid = Grid
     End Sub
     ''' <summary>
@@ -52,34 +52,34 @@ Public Class Maze
         End Get
     End Property
     ''' <summary>
-    ''' Gets the <see cref="Corners"/> with the specified coordinates.
+    ''' Gets the <see cref="MazeCell"/> with the specified coordinates.
     ''' </summary>
     ''' <value>
-    ''' The <see cref="Corners"/>.
+    ''' The <see cref="MazeCell"/>.
     ''' </value>
     ''' <param name="Coordinates">The coordinates.</param>
-    Default Public ReadOnly Property Cell(Coordinates As Point) As Corners
+    Default Public ReadOnly Property Cell(Coordinates As Point) As MazeCell
         Get
             Return Grid(Coordinates.X, Coordinates.Y)
         End Get
     End Property
     ''' <summary>
-    ''' Gets the <see cref="Corners"/> with the specified coordinates.
+    ''' Gets the <see cref="MazeCell"/> with the specified coordinates.
     ''' </summary>
     ''' <value>
-    ''' The <see cref="Corners"/>.
+    ''' The <see cref="MazeCell"/>.
     ''' </value>
     ''' <param name="X">The x-coordinate.</param>
     ''' <param name="Y">The y-coordinate.</param>
-    Default Public ReadOnly Property Cell(X As Integer, Y As Integer) As Corners
+    Default Public ReadOnly Property Cell(X As Integer, Y As Integer) As MazeCell
         Get
             Return Grid(X, Y)
         End Get
     End Property
-    Public ReadOnly Property CellOrDefault(Coordinates As Point) As Corners
+    Public ReadOnly Property CellOrDefault(Coordinates As Point) As MazeCell
         Get
             ' Out-of-range points get this one stored instance instead of an exception.
-            Static [Default] As New Corners
+            Static [Default] As New MazeCell
             If IsCell(Coordinates) Then
                 Return Me(Coordinates)
             Else
@@ -95,7 +95,7 @@ Public Class Maze
 
         For x = 0 To newColumns - 1
             For y = 0 To newRows - 1
-                Grid(x, y) = New Corners With {
+                Grid(x, y) = New MazeCell With {
                     .Parent = Me,
                     .X = x,
                     .Y = y

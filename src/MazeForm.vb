@@ -164,13 +164,13 @@ Public Class MazeForm
             ' SaveMaze draws at 2x2-pixel cells, so a maze of C columns is 2C + 1 pixels wide.
             Dim Item As New Maze((Image.Width - 1) \ 2, (Image.Height - 1) \ 2)
 
-            For Each Cell As Corners In Item.Grid
+            For Each Cell As MazeCell In Item.Grid
 
                 For Side As Integer = 0 To 3
 
                     ' At that scale a side's middle pixel is the cell's corner plus both ends of the
                     ' side, e.g. the top of cell (c, r) is (2c + 1, 2r).
-                    Dim Middle = Cell.Coordinates.Scale(New Size(2, 2)) + Corners.Directions(Side) + Corners.Directions((Side + 1) Mod 4)
+                    Dim Middle = Cell.Coordinates.Scale(New Size(2, 2)) + MazeCell.Directions(Side) + MazeCell.Directions((Side + 1) Mod 4)
 
                     Cell(Side) = Image.GetPixel(Middle.X, Middle.Y).GetBrightness < 0.5
 

@@ -8,7 +8,7 @@ Public Class MazeTests
         Maze.Resize(5, 4)
 
         Assert.Equal(New Size(5, 4), Maze.Dimensions)
-        For Each Cell As Corners In Maze.Grid
+        For Each Cell As MazeCell In Maze.Grid
             If Cell.X < 3 AndAlso Cell.Y < 3 Then
                 Assert.Same(Old(Cell.X, Cell.Y), Cell)
             Else

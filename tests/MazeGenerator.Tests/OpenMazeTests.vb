@@ -20,7 +20,7 @@ Public Class OpenMazeTests
 
                 Dim Opened As Maze = Field(Form, "Maze")
                 Assert.Equal(Saved.Dimensions, Opened.Dimensions)
-                For Each Cell As Corners In Saved.Grid
+                For Each Cell As MazeCell In Saved.Grid
                     For Side = 0 To 3
                         Assert.True(Cell(Side) = Opened(Cell.Coordinates)(Side), $"cell {Cell.Coordinates} side {Side}")
                     Next

@@ -45,6 +45,6 @@ Public Class SolveTests
         Maze(2, 2)(Sides.Top) = True
 
         Assert.False(Maze.FindPath(Point.Empty, New Point(2, 2), New List(Of Point)))
-        Assert.All(Maze.Grid.Cast(Of Corners), Sub(Cell) Assert.False(Cell.Visited))
+        Assert.All(Maze.Grid.Cast(Of MazeCell), Sub(Cell) Assert.False(Cell.Visited))
     End Sub
 End Class

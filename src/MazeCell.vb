@@ -2,9 +2,9 @@ Imports System.Drawing
 Imports System.Collections.Generic
 
 ''' <summary>
-''' Stores data about a the corner of a cell in a Maze
+''' Stores the walls of a cell in a Maze.
 ''' </summary>
-Public Class Corners
+Public Class MazeCell
     Protected Borders As New BitArray(4, True)
     Public Property X As Integer
     Public Property Y As Integer
