@@ -10,7 +10,7 @@ Public Class MazeCell
     Public Property Y As Integer
     Public Property Parent As Maze
     Public Property Visited As Boolean
-    Public Shared Property Directions() As List(Of Point) = New List(Of Point) _
+    Public Shared Property Corners() As List(Of Point) = New List(Of Point) _
         From {
             New Point(1, 1),
             New Point(1, 0),
@@ -39,7 +39,7 @@ Public Class MazeCell
     ''' Any Sides value wraps into 0 to 3, so Direction + 2 names the opposite side, e.g. 3 + 2 = 5,
     ''' which wraps to 1.
     ''' </summary>
-    Default Public Property Corner(Direction As Sides) As Boolean
+    Default Public Property Wall(Direction As Sides) As Boolean
         Get
             Return Borders(Direction Mod 4)
         End Get

@@ -170,7 +170,7 @@ Public Class MazeForm
 
                     ' At that scale a side's middle pixel is the cell's corner plus both ends of the
                     ' side, e.g. the top of cell (c, r) is (2c + 1, 2r).
-                    Dim Middle = Cell.Coordinates.Scale(New Size(2, 2)) + MazeCell.Directions(Side) + MazeCell.Directions((Side + 1) Mod 4)
+                    Dim Middle = Cell.Coordinates.Scale(New Size(2, 2)) + MazeCell.Corners(Side) + MazeCell.Corners((Side + 1) Mod 4)
 
                     Cell(Side) = Image.GetPixel(Middle.X, Middle.Y).GetBrightness < 0.5
 

@@ -49,8 +49,8 @@ Public Class Painter
 
 				For Side As Integer = Start To Ending
 					If Cell(Side) Then _
-						Surface.DrawLine(Wall, Location + MazeCell.Directions(Side).Scale(CellSize),
-					                 Location + MazeCell.Directions((Side + 1) Mod 4).Scale(CellSize))
+						Surface.DrawLine(Wall, Location + MazeCell.Corners(Side).Scale(CellSize),
+					                 Location + MazeCell.Corners((Side + 1) Mod 4).Scale(CellSize))
 				Next
 			Next
 		Next
