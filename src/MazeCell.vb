@@ -54,7 +54,7 @@ Public Class MazeCell
         If Borders(Direction) <> Value Then
             Borders(Direction) = Value
             If Parent IsNot Nothing Then
-                Parent.CellOrDefault(Coordinates + Maze.Directions(Direction))(CType(Direction + 2, Sides)) = Value
+                Parent.CellOrDefault(Coordinates + Maze.Directions(Direction))(Direction + 2) = Value
             End If
         End If
     End Sub
