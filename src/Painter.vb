@@ -41,11 +41,10 @@ Public Class Painter
 				Dim Coordinates As New Point(Column, Row)
 				Dim Location = Origin + Me(Coordinates)
 				Dim Cell = Item(Coordinates)
-				' Inner cells draw only Top (1) and Left (2), so a wall shared with a neighbour is
-				' drawn once; Right (0) starts only in the last column and Bottom (3) only in the
-				' last row.
-				Dim Start = If(Column = Item.Columns - 1, 0, 1)
-				Dim Ending = If(Row = Item.Rows - 1, 3, 2)
+				' Inner cells draw only Top and Left, so a wall shared with a neighbour is drawn
+				' once; Right starts only in the last column and Bottom only in the last row.
+				Dim Start = If(Column = Item.Columns - 1, Sides.Right, Sides.Top)
+				Dim Ending = If(Row = Item.Rows - 1, Sides.Botttom, Sides.Left)
 
 				For Side As Integer = Start To Ending
 					If Cell(Side) Then _
